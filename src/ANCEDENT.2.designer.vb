@@ -1,0 +1,57 @@
+Partial Class ANCEDENT
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveAsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Tb302 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb301 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb304 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb303 As System.Windows.Forms.TextBox
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Tb404 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb403 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb402 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb401 As System.Windows.Forms.TextBox
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Tb408 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb407 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb406 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb405 As System.Windows.Forms.TextBox
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents Tb508 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb507 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb506 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb505 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb504 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb503 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb502 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb501 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb516 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb515 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb514 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb513 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb512 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb511 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb510 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb509 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb608 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb607 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb606 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb605 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb604 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb603 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb602 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb601 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb610 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb609 As System.Windows.Forms.TextBox
+    Friend WithEvents Tb616 As System.Windows.Forms.TextBox
+End Class
