@@ -17,9 +17,10 @@ Partial Public Class ANCEDENT
         Me.InformationToolStripMenuItem.Enabled = True
 
         xedir = FileIO.FileSystem.CurrentDirectory
-        ' The drive letter is compared in upper case, so "c:\..." also passes. Me.Close does not
-        ' leave this Sub; the code after the outer End If still runs.
-        If UCase(Mid(xedir, 1, 2)) <> "C:" Then
+        ' The drive letter is compared in upper case, so "c:\..." also passes, as does a folder on
+        ' the root file system "/". Me.Close does not leave this Sub; the code after the outer
+        ' End If still runs.
+        If UCase(Mid(xedir, 1, 2)) <> "C:" And Mid(xedir, 1, 1) <> "/" Then
             MsgBox("Software must be installed on the C:\ drive," & vbCrLf & "sometimes referred to as the Local Disk." & vbCrLf & vbCrLf & "Further information on installation can be" & vbCrLf & "found at:" & vbCrLf & vbCrLf & "www.meridiansoftworks.example", vbOKOnly, "ANCESTORS installation incomplete")
             Me.Close()
         Else
@@ -206,12 +207,18 @@ TROUBLE:
             ' Only the first line is used; an empty file makes LineInput raise an error, which
             ' goes to ECH.
             ccas = Trim(LineInput(idar))
+            'File misc settings
+            ReDim lerr(0)
+            ' FileClose takes an array of file numbers; this one-element array closes only this
+            ' file.
+            lerr(0) = idar
+            FileClose(lerr)
             chara = Len(ccas)
-            ' Accepts only a line longer than two characters, starting with C or c and ending with
-            ' a backslash; "C:\Charts\" becomes "C:\Charts". Anything else falls back to "C:", and
+            ' Accepts only a line longer than two characters, starting with C, c or / and ending
+            ' with a backslash; "C:\Charts\" becomes "C:\Charts". Anything else falls back to "C:", and
             ' Diwri is given "C:\".
             If chara > 2 And _
-                (UCase(Mid(ccas, 1, 1)) = "C") And _
+                (UCase(Mid(ccas, 1, 1)) = "C" Or Mid(ccas, 1, 1) = "/") And _
                 (Mid(ccas, chara, 1) = "\") Then
                 ccas = Mid(ccas, 1, chara - 1)
 
@@ -227,12 +234,6 @@ TROUBLE:
                 slanc = "C:"
                 Diwri("ANC", slanc & "\")
             End If
-            'File misc settings
-            ReDim lerr(0)
-            ' FileClose takes an array of file numbers; this one-element array closes only this
-            ' file.
-            lerr(0) = idar
-            FileClose(lerr)
         Else
             'slanc default
             slanc = "C:"
@@ -247,9 +248,13 @@ TROUBLE:
             idar = FreeFile()
             FileOpen(idar, xedir & "\OUPNG.txt", OpenMode.Input)
             ccas = Trim(LineInput(idar))
+            'File misc settings
+            ReDim lerr(0)
+            lerr(0) = idar
+            FileClose(lerr)
             chara = Len(ccas)
             If chara > 2 And _
-                (UCase(Mid(ccas, 1, 1)) = "C") And _
+                (UCase(Mid(ccas, 1, 1)) = "C" Or Mid(ccas, 1, 1) = "/") And _
                 (Mid(ccas, chara, 1) = "\") Then
                 ccas = Mid(ccas, 1, chara - 1)
 
@@ -266,10 +271,6 @@ TROUBLE:
                 Diwri("PNG", slpng & "\")
 
             End If
-            'File misc settings
-            ReDim lerr(0)
-            lerr(0) = idar
-            FileClose(lerr)
         Else
             'slpng default
             slpng = "C:"

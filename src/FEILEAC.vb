@@ -430,9 +430,9 @@ L0:
                 ' save as PNG bitmap
                 bm.Save(save)
 
-                ' The folder remembered is that of the data file (actpafi), not the one just saved
-                ' to. slpng and Diwri are updated only when that folder differs and exists.
-                slp2 = System.IO.Path.GetDirectoryName(actpafi) ' get path of data file without filename
+                ' The folder remembered is that of the file just saved to. slpng and Diwri are
+                ' updated only when that folder differs and exists.
+                slp2 = System.IO.Path.GetDirectoryName(save) ' get path of saved file without filename
 
                 If slp2 = slpng Then
                     ' do not copy to registry or list back again to listbox2
