@@ -10,8 +10,9 @@ Friend Module Ui
 
     ''' <summary>
     ''' Runs act while a timer answers each new window on top: a message box is noted in Said and
-    ''' closed with its first button; any other window is handed to the next of steps, or closed
-    ''' when none is left. A step runs from the window's own message loop, so it may open more.
+    ''' closed with its first button; any other window is activated and handed to the next of steps,
+    ''' or closed when none is left. A step runs from the window's own message loop, so it may open
+    ''' more.
     ''' </summary>
     Friend Sub Answer(act As Action, ParamArray steps() As Action(Of Form))
         Dim before = Application.OpenForms.Cast(Of Form)().ToList()
@@ -28,7 +29,12 @@ Friend Module Ui
                     last = Nothing
                     top.Controls.OfType(Of Button)().First().PerformClick()
                 ElseIf todo.Count > 0 Then
-                    top.BeginInvoke(todo.Dequeue(), top)
+                    Dim [step] = todo.Dequeue()
+                    ' With no window manager here, nothing activates the window; a desktop would.
+                    top.BeginInvoke(Sub()
+                                        Raise(top, "OnActivated", EventArgs.Empty)
+                                        [step](top)
+                                    End Sub)
                 Else
                     top.Close()
                 End If
@@ -95,7 +101,7 @@ Friend Module Ui
 
     ''' <summary>Raises a control's own event, such as OnClick, as the user's action does.</summary>
     Friend Sub Raise(c As Control, name As String, e As EventArgs)
-        GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
+        c.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
     End Sub
 
     ''' <summary>Reads, or with a value sets, a private field of the program.</summary>
