@@ -1,10 +1,4 @@
 Public Class ChartTests
-    Private Shared Function Folder(name As String) As String
-        Dim path = IO.Path.GetFullPath(name)
-        IO.Directory.CreateDirectory(path)
-        Return path
-    End Function
-
     Private Shared Sub AssertChartSaved(png As String)
         Assert.StartsWith("Save Request Successful|Displayed Chart has been saved to:", Said.Last())
         Using chart As New Bitmap(png)
@@ -18,7 +12,7 @@ Public Class ChartTests
     <Fact>
     Public Sub CircleChartDrawsTheDataPageAndSavesAPng()
         Dim page = Start()
-        Dim png = IO.Path.Combine(Folder("circle"), "chart.png")
+        Dim png = IO.Path.Combine(IO.Directory.CreateDirectory("circle").FullName, "chart.png")
         Dim size As Size
         Answer(Sub() page.CircleToolStripMenuItem.PerformClick(),
                Sub(f)
@@ -35,7 +29,7 @@ Public Class ChartTests
     <Fact>
     Public Sub SemicircleChartDrawsTheDataPageAndSavesAPng()
         Dim page = Start()
-        Dim png = IO.Path.Combine(Folder("semicircle"), "chart.png")
+        Dim png = IO.Path.Combine(IO.Directory.CreateDirectory("semicircle").FullName, "chart.png")
         Dim image As Image = Nothing
         Answer(Sub() page.SemicircleToolStripMenuItem.PerformClick(),
                Sub(f)
@@ -56,7 +50,7 @@ Public Class ChartTests
     <Fact>
     Public Sub RectangleChartDrawsTheDataPageAndSavesAPngItsFolderRemembered()
         Dim page = Start()
-        Dim png = IO.Path.Combine(Folder("rectangle"), "chart.png")
+        Dim png = IO.Path.Combine(IO.Directory.CreateDirectory("rectangle").FullName, "chart.png")
         Dim whole, actual As Boolean
         Answer(Sub() page.ButterflyToolStripMenuItem.PerformClick(),
                Sub(f)
@@ -82,7 +76,7 @@ Public Class ChartTests
     Public Sub TheNextStartReadsBackTheRememberedFoldersAndFallsBackWhenOneIsMissing()
         Dim page = Start()
         Assert.Equal("C:\", IO.File.ReadAllLines("OUANC.txt")(0))
-        Dim charts = Folder("remembered")
+        Dim charts = IO.Directory.CreateDirectory("remembered").FullName
         IO.File.WriteAllText("OUPNG.txt", charts & "\" & vbCrLf)
         IO.File.WriteAllText("OUANC.txt", "/no/such/folder\" & vbCrLf)
         page = Start(keep:=True)
