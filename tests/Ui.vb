@@ -24,6 +24,8 @@ Friend Module Ui
                 Dim top = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible AndAlso Not before.Contains(f))
                 If top Is Nothing OrElse top Is last Then Return
                 last = top
+                ' Mono's Form finalizer lays out the owner on the finalizer thread, which can crash or hang the run.
+                GC.SuppressFinalize(top)
                 If top.GetType().Name = "MessageBoxForm" Then
                     Said.Add(top.Text & "|" & CStr(Hidden(top, "msgbox_text")))
                     last = Nothing
