@@ -10,8 +10,6 @@ int GetVolumeInformationA(const char *root, char *volname, int volnamesize, unsi
 {
     struct statvfs st;
     const char *path = root;
-    if (root == NULL || serial == NULL)
-        return 0;
     if (strlen(root) >= 2 && root[1] == ':')
         path = "/";
     if (statvfs(path, &st) != 0)
