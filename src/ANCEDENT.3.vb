@@ -147,7 +147,7 @@ Partial Public Class ANCEDENT
         ko(0, 1, 0) = 165 : ko(0, 1, 1) = 255 : ko(0, 1, 2) = 170
         ko(0, 2, 0) = 255 : ko(0, 2, 1) = 255 : ko(0, 2, 2) = 255
         'pallet item 1 =  Blue
-        ko(1, 0, 0) = 0 : ko(1, 0, 0) = 0 : ko(1, 0, 0) = 0
+        ko(1, 0, 0) = 0 : ko(1, 0, 1) = 0 : ko(1, 0, 2) = 0
         ko(1, 1, 0) = 0 : ko(1, 1, 1) = 0 : ko(1, 1, 2) = 205
         ko(1, 2, 0) = 240 : ko(1, 2, 1) = 0 : ko(1, 2, 2) = 0
         'pallet item 2 =  Green
@@ -280,6 +280,8 @@ TROUBLE:
         I = 3
         Exit Sub
 ECH:
+        ' An error, such as LineInput on an empty file, skips the FileClose above.
+        FileClose(idar)
         MsgBox("Possible problem with knowing where to start looking" & vbCrLf & _
                           "for user data and graphics files." & vbCrLf & _
                           vbCrLf & _
@@ -741,6 +743,7 @@ ECH:
         Return True
         Exit Function
 Shoe:
+        FileClose(idar)
         MsgBox("A614", MsgBoxStyle.OkOnly, "Error with saving")
         Exit Function
 

@@ -168,14 +168,14 @@ Public Class CIOR
         '
         whu = 0
         ' display horizontal scroll
-        If ChtC.Width > ChtC.Image.Width - VScrollBar1.Width Then
+        If ChtC.Width >= ChtC.Image.Width Then
             HScrollBar1.Visible = False
         Else
             HScrollBar1.Visible = True
         End If
         '
         ' display vertical scroll bar
-        If ChtC.Height > ChtC.Image.Height - HScrollBar1.Height Then
+        If ChtC.Height >= ChtC.Image.Height Then
             VScrollBar1.Visible = False
         Else
             VScrollBar1.Visible = True
@@ -186,12 +186,15 @@ Public Class CIOR
         Dim g As Graphics
         g = ChtC.CreateGraphics
         whu = 0
+        ' Value changes only after this event, so the bar being moved takes its new value now.
+        If sender Is HScrollBar1 Then HScrollBar1.Value = se.NewValue Else VScrollBar1.Value = se.NewValue
         ' Copies the part of the image at the scroll offset straight onto the box. whu is 0 while
         ' drawing and 6 afterwards; Paint has no case for 6 and resets it to 0, so a repaint here
         ' never reruns the chart drawing.
         g.DrawImage(ChtC.Image, New Rectangle(0, 0, ChtC.Right - VScrollBar1.Width, _
             ChtC.Bottom - HScrollBar1.Height), New Rectangle(HScrollBar1.Value, _
             VScrollBar1.Value, ChtC.Right - VScrollBar1.Width, ChtC.Bottom - HScrollBar1.Height), GraphicsUnit.Pixel)
+        g.Dispose()
         whu = 6
         ChtC.Update()
     End Sub
@@ -753,6 +756,7 @@ err_ConcenNet:
         VScrollBar1.Dock = System.Windows.Forms.DockStyle.Right
         VScrollBar1.Visible = False
         HScrollBar1.Visible = False
+        If cbm IsNot Nothing Then ChtC.Image = Nothing : cbm.Dispose() ' the previous drawing
         cbm = New Bitmap(ix, iy)
         ChtC.Image = cbm
         xc = ix \ 2
@@ -961,6 +965,8 @@ err_DmGen1:
             '
             '
             drele = 360 / 2 ^ (gene - 1)
+            ' Cleared for each generation, so no size found in an earlier one is read here.
+            ReDim ustrxli(32, 4)
             For slice = 1 To 2 ^ (gene - 1)
                 warads = (((slice - 1) / 2 ^ (gene - 1)) * 360)
                 Select Case gene
@@ -1111,7 +1117,7 @@ err_Boc:
         SaveFileDialog1.Filter = "Compressed Bitmap Files|*.png"
         SaveFileDialog1.Title = "Save Chart to a Graphics File"
         SaveFileDialog1.FileName = "*.png"
-        SaveFileDialog1.ShowDialog()
+        If SaveFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         tofile = SaveFileDialog1.FileName
         '
         Try

@@ -1,5 +1,6 @@
 Public Class DENTED
     Dim honas As Boolean
+    Dim shwn As Boolean
     Private Sub DENTED_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Starts in the four-line person layout. The designer's limit of 40 on boxes 5 to 12 is
         ' replaced here and again in Ubj.
@@ -8,6 +9,10 @@ Public Class DENTED
     End Sub
     Private Sub DENTED_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         On Error GoTo L5
+        ' Activated comes again whenever the user returns from another window. The boxes are
+        ' filled, and nas taken, only at the first activation of each showing.
+        If shwn Then Exit Sub
+        shwn = True
         ' Taken before any Text is set below, because every Text change sets nas. Cancel restores
         ' this value, so merely loading or clearing the boxes does not count as an edit.
         honas = nas
@@ -102,6 +107,9 @@ Public Class DENTED
         Exit Sub
 L5:     MsgBox("D132", , "Error")
     End Sub
+    Private Sub DENTED_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        shwn = False
+    End Sub
     Private Sub MTbxs()
         Txe1.Text = ""
         Txe2.Text = ""
@@ -175,24 +183,17 @@ L0:     MTbxs()
         Me.Close()
     End Sub
     Private Sub Ubj()
-        Dim x, y, cr, lexx, le As Integer
+        Dim x, y, cr, le As Integer
         Dim mcc As Integer = 30
         Dim s3 As String
         On Error GoTo L0
         MTbxs()
         Viz5to12(True)
         ' MaxLength limits only typing, so a loaded line longer than 30 characters still shows in
-        ' full.
+        ' full, and ee is not cut: Cancel hands it back whole.
         Cha1to12(mcc)
         ee = Trim(ee)
         le = Len(ee)
-        If le > 0 Then
-            ' Twelve lines of 30 characters, each followed by a slash, gives 372 characters.
-            lexx = 12 * (mcc + 1)
-            If le > lexx Then
-                ee = Mid(ee, 1, lexx)
-            End If
-        End If
         cr = 1
 
         x = 1

@@ -81,14 +81,14 @@ Public Class FEILEAC
 
         ' Apply our logic to each axis's ScrollBar
         ' X Axis
-        If ChtA.Width > ChtA.Image.Width - VScrollBar1.Width Then
+        If ChtA.Width >= ChtA.Image.Width Then
             HScrollBar1.Visible = False
         Else
             HScrollBar1.Visible = True
         End If
 
         ' Y Axis
-        If ChtA.Height > ChtA.Image.Height - HScrollBar1.Height Then
+        If ChtA.Height >= ChtA.Image.Height Then
             VScrollBar1.Visible = False
         Else
             VScrollBar1.Visible = True
@@ -102,6 +102,8 @@ Public Class FEILEAC
         Dim mog As Graphics = ChtA.CreateGraphics
 
         whu = 0
+        ' Value changes only after this event, so the bar being moved takes its new value now.
+        If sender Is HScrollBar1 Then HScrollBar1.Value = se.NewValue Else VScrollBar1.Value = se.NewValue
 
         ' Note that while the location of the ScrollBar controls need 
         ' to consider the addition of the opposite scrollbar control...
@@ -117,6 +119,7 @@ Public Class FEILEAC
            New Rectangle(0, 0, ChtA.Right - VScrollBar1.Width, ChtA.Bottom - HScrollBar1.Height), _
            New Rectangle(HScrollBar1.Value, VScrollBar1.Value, ChtA.Right - VScrollBar1.Width, ChtA.Bottom - HScrollBar1.Height), _
             GraphicsUnit.Pixel)
+        mog.Dispose()
 
         ' Hook Graphic/PaintChart event
         whu = 6
@@ -188,7 +191,7 @@ Public Class FEILEAC
         OpenFileDialog1.RestoreDirectory = False
 
         'files are picked and loaded from this point
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         picpafi = OpenFileDialog1.FileName
 
         whu = 0
@@ -292,6 +295,7 @@ Public Class FEILEAC
         ' The full chart size must be set before whu = 4 so that the bitmap creation and the
         ' capture below both work at ix × iy.
         ChtA.Size = New Size(ix, iy)
+        If bm IsNot Nothing Then ChtA.Image = Nothing : bm.Dispose() ' release the previous chart
         whu = 4 ' set picturebox to create bitmap 
         ' Refresh paints at once, so bm exists by the next line. Its resolution comes from the
         ' paint Graphics.
@@ -420,7 +424,7 @@ L0:
         SaveFileDialog1.Filter = "Compressed Bitmap Files|*.png"
         SaveFileDialog1.Title = "Save Chart to a Graphics File"
         SaveFileDialog1.FileName = "*.png"
-        SaveFileDialog1.ShowDialog() ' select a file to save chart to
+        If SaveFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub ' select a file to save chart to
 
         save = SaveFileDialog1.FileName
 
@@ -599,8 +603,8 @@ L0:
                     ' to 40). Example: 5 lines and hmx 14 give 84, so elh = 84 + ap.
                     aslie = CInt(Int(maxq1 * hmx * 1.2))
                     elh = aslie + ap
-                    gf.DrawEllipse(pn, eslie, ciy - elh \ 2, uwrng, elh)
                     gf.FillEllipse(ffb, eslie, ciy - elh \ 2, uwrng, elh)
+                    gf.DrawEllipse(pn, eslie, ciy - elh \ 2, uwrng, elh)
                     finji = CInt(hmx)
 
                     For ktr3 = 1 To maxq1
@@ -666,7 +670,6 @@ L0:
                                 aname(4) = g6(ktr2, 4)
                         End Select
 
-                        gf.DrawRectangle(pn, eslie, aslie, uwrng, uhrng)
                         ' Odd members take the slot 3 colour and even members slot 4.
                         If ktr2 Mod 2 = 1 Then
                             bru = fwb
@@ -674,6 +677,7 @@ L0:
                             bru = mbb
                         End If
                         gf.FillRectangle(bru, eslie, aslie, uwrng, uhrng)
+                        gf.DrawRectangle(pn, eslie, aslie, uwrng, uhrng)
 
                         ' A rectangle whose first line is empty gets no text at all, even if later
                         ' lines are filled.

@@ -195,7 +195,8 @@ Trubok:
 
         klb = Val(Mid(sender.name.ToString, 3, 1))
         ' Runs from slot 5 down. A slot with any negative component is cleared to -1 and mxco
-        ' drops below it. Slots above mxco get no brush.
+        ' drops below it, and the loop goes on so the slots below still get their brushes. Slots
+        ' above mxco get no brush.
         For xc = 5 To 0 Step -1
             If mxco(klb) >= xc Then
                 If ko(klb, xc, 0) < 0 Or ko(klb, xc, 1) < 0 Or ko(klb, xc, 2) < 0 Then
@@ -203,7 +204,6 @@ Trubok:
                     For x = 0 To 2
                         ko(klb, xc, x) = -1
                     Next x
-                    Exit For
                 Else
                     kobra(xc) = New SolidBrush(Color.FromArgb(255, ko(klb, xc, 0), ko(klb, xc, 1), ko(klb, xc, 2)))
                 End If
@@ -247,6 +247,9 @@ Trubok:
                     graph.DrawLine(Pens.Black, 88, 3, 102, 17)
                 End If
         End Select
+        For xc = 0 To 5
+            If kobra(xc) IsNot Nothing Then kobra(xc).Dispose()
+        Next
         kflag = 0
     End Sub
 
@@ -346,6 +349,7 @@ RukoErr:
         MsgBox("Filename " & xedir & "\" & "EXTRACOL.txt", MsgBoxStyle.OkOnly, "Extra Colours File saved successfully")
         Return True
 RukoErr:
+        FileClose(port)
         MsgBox("K291", MsgBoxStyle.OkOnly, "Error Saving Extra Colours File")
 
     End Function

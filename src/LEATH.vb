@@ -162,15 +162,14 @@ Public Class LEATH
     End Sub
     Private Sub DisplayScrollBars()
         whu = 0
-        ' Each bar shows only when the image overhangs the control by at least the other bar's
-        ' thickness.
-        If ChtL.Width <= ChtL.Image.Width - VScrollBar1.Width Then
+        ' Each bar shows when the image overhangs the control, so no part of it is out of reach.
+        If ChtL.Width < ChtL.Image.Width Then
             HScrollBar1.Visible = True
         Else
             HScrollBar1.Visible = False
         End If
 
-        If ChtL.Height <= ChtL.Image.Height - HScrollBar1.Height Then
+        If ChtL.Height < ChtL.Image.Height Then
             VScrollBar1.Visible = True
         Else
             VScrollBar1.Visible = False
@@ -182,11 +181,14 @@ Public Class LEATH
         Dim gr As Graphics
         gr = ChtL.CreateGraphics()
         whu = 0
+        ' Value changes only after this event, so the bar being moved takes its new value now.
+        If sender Is HScrollBar1 Then HScrollBar1.Value = se.NewValue Else VScrollBar1.Value = se.NewValue
         ' This copies the part of the image at the scroll offsets straight onto the control. It is
         ' not kept, so the next normal paint shows the image at offset 0 again.
         gr.DrawImage(ChtL.Image, New Rectangle(0, 0, ChtL.Right - VScrollBar1.Width, ChtL.Bottom - HScrollBar1.Height), _
                     New Rectangle(HScrollBar1.Value, VScrollBar1.Value, ChtL.Right - VScrollBar1.Width, ChtL.Bottom - HScrollBar1.Height), _
                     GraphicsUnit.Pixel)
+        gr.Dispose()
         ' ChtL_Paint has no case for 6, so the Update below draws nothing extra.
         whu = 6
         ChtL.Update()
@@ -838,7 +840,7 @@ Zero:
 
         gwht = CSng((onemx + 2) * Int(g1fohi) + ug1diamadj)
 
-        If lnwi > gwht Then
+        If lnwi \ 2 > gwht Then
             cenrad = lnwi \ 2
         Else
             cenrad = gwht
@@ -873,8 +875,6 @@ L0:
         Dim tsw(,) As Single
         Dim sbnam As Integer   'raise/lower text in ancestor sectors
         Dim wsiz(80) As Single
-        ' This holds up to 32 sectors by 4 lines, which is the count for generation 6.
-        tsw = New Single(32, 4) {}
         On Error GoTo L0
         'On current screen find the ancestor sector circle arcs
         '------------------------------------------------------
@@ -907,6 +907,9 @@ L0:
 
 
             cng = CSng(180 / 2 ^ (ge - 1))
+            ' This holds up to 32 sectors by 4 lines, which is the count for generation 6. It is
+            ' made anew for each generation, so no size found in an earlier one is read here.
+            tsw = New Single(32, 4) {}
             For i3 = 1 To 2 ^ (ge - 1)
                 ang1 = CSng((i3 - 1) / 2 ^ (ge - 1) * 180)
 

@@ -124,10 +124,11 @@ sraerr:
     Public Function Diwri(ByVal ancorpng As String, ByVal dilin As String) As Boolean
 
         On Error GoTo berr
+        Dim slot As Integer
 
         ' Any other value writes nothing and returns False.
         If ancorpng = "ANC" Or ancorpng = "PNG" Then
-            Dim slot As Integer = FreeFile()
+            slot = FreeFile()
             ' Output mode replaces any earlier file.
             FileOpen(slot, xedir & "\OU" & ancorpng & ".txt", OpenMode.Output)
             PrintLine(slot, dilin)
@@ -139,6 +140,7 @@ sraerr:
         Exit Function
 
 berr:
+        FileClose(slot)
         MsgBox("Start Looking data may not have saved." & vbCrLf & vbCrLf & "E495   " & ancorpng, , "File Operations")
 
     End Function

@@ -20,10 +20,54 @@ Public Class ChartTests
                    chart.Drin()
                    size = chart.ChtC.Image.Size
                    chart.SaveDisplayedGraphTobmpFileToolStripMenuItem.PerformClick()
+                   ' No step is left for this dialog, so it is cancelled.
+                   chart.SaveDisplayedGraphTobmpFileToolStripMenuItem.PerformClick()
                End Sub,
                FileName(png))
         Assert.True(size.Width > 680 AndAlso size.Width = size.Height)
         AssertChartSaved(png)
+        Assert.Single(Said, Function(s) s.Contains("Save Request"))
+    End Sub
+
+    ''' <summary>Opens a chart from the menu, draws it as a click on it does, and reads it.</summary>
+    Private Shared Function Drawn(Of T)(menu As ToolStripMenuItem, read As Func(Of Form, T)) As T
+        Dim value As T
+        Answer(Sub() menu.PerformClick(),
+               Sub(f)
+                   CallByName(f, "Drin", CallType.Method)
+                   value = read(f)
+                   f.Close()
+               End Sub)
+        Return value
+    End Function
+
+    Private Shared Function FontSizes(chart As Form) As Single()
+        Return CType(CType(Hidden(chart, "fsz"), Single()).Clone(), Single())
+    End Function
+
+    <Fact>
+    Public Sub ACircleGenerationIsSizedByItsOwnLinesAlone()
+        Dim page = Start()
+        Behind(page)
+        Dim before = Drawn(page.CircleToolStripMenuItem, AddressOf FontSizes)
+        page.Tb201.Text = New String("W"c, 70)
+        Dim after = Drawn(page.CircleToolStripMenuItem, AddressOf FontSizes)
+        Assert.True(after(2) < before(2), String.Join(",", before) & " | " & String.Join(",", after))
+        Assert.Equal(before.Skip(3), after.Skip(3))
+    End Sub
+
+    <Fact>
+    Public Sub TheSemicircleCentreHoldsTheSubjectLinesAndAGenerationIsSizedByItsOwnLinesAlone()
+        Dim page = Start()
+        Behind(page)
+        page.Tb101.Text = "Henry Jones Smith/Cardiff/Wales/1900"
+        Dim before = Drawn(page.SemicircleToolStripMenuItem, AddressOf FontSizes)
+        Dim centre = Drawn(page.SemicircleToolStripMenuItem, Function(f) {CInt(Hidden(f, "cenrad")), CInt((4 + 2) * Int(CSng(Hidden(f, "g1fohi")))) + CInt(Hidden(f, "ug1diamadj"))})
+        Assert.True(centre(0) >= centre(1), centre(0) & " < " & centre(1))
+        page.Tb201.Text = New String("W"c, 70)
+        Dim after = Drawn(page.SemicircleToolStripMenuItem, AddressOf FontSizes)
+        Assert.True(after(2) < before(2), String.Join(",", before) & " | " & String.Join(",", after))
+        Assert.Equal(before.Skip(3), after.Skip(3))
     End Sub
 
     <Fact>

@@ -43,10 +43,14 @@ Public Class ColourTests
 
     <Fact>
     Public Sub Par2koTakesLinesInSlotOrderAndRefusesValuesOutOfBounds()
-        Start()
+        Dim page = Start()
         Dim colours = My.MyProject.Forms.KORMAT
         Assert.True(CBool(Rule(colours, "Par2ko", 8, "1,2,3")))
         Assert.Equal({1, 2, 3, 4}, {ko(1, 4, 0), ko(1, 4, 1), ko(1, 4, 2), mxco(1)})
+        ' Slot 3 is still unset under slot 4: the row drops back to its standard colours, which draw.
+        Answer(Sub() page.ExtraColoursToolStripMenuItem.PerformClick())
+        Assert.Equal(2, mxco(1))
+        Assert.Equal(Color.FromArgb(0, 0, 205).ToArgb(), cobm(1).GetPixel(27, 10).ToArgb())
         Assert.True(CBool(Rule(colours, "Par2ko", 18, "-1,-1,-1")))
         Assert.Equal({-1, 2}, {ko(5, 5, 0), mxco(5)})
         Assert.False(CBool(Rule(colours, "Par2ko", 19, "4,5,6")))

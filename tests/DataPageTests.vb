@@ -15,6 +15,7 @@ Public Class DataPageTests
                Edit(Sub(d)
                         lines = d.Text & "|" & d.Txe1.Text & "|" & d.Txe5.Visible
                         d.Txe2.Text = " 1880-1950 "
+                        Raise(d, "OnActivated", EventArgs.Empty) ' back from another window
                         d.Txe4.Text = "Cardiff"
                     End Sub))
         Assert.Equal("Data Entry/Edit - Male Parent|William Jones|False", lines)
@@ -22,7 +23,11 @@ Public Class DataPageTests
         Assert.True(nas)
 
         nas = False
-        Answer(Sub() Raise(page.Tb202, "OnClick", EventArgs.Empty), Edit(Sub(d) d.Txe1.Text = "Changed", ok:=False))
+        Answer(Sub() Raise(page.Tb202, "OnClick", EventArgs.Empty),
+               Edit(Sub(d)
+                        d.Txe1.Text = "Changed"
+                        Raise(d, "OnActivated", EventArgs.Empty)
+                    End Sub, ok:=False))
         Assert.Equal("Mary Smith", page.Tb202.Text)
         Assert.False(nas)
 
@@ -36,6 +41,12 @@ Public Class DataPageTests
         Assert.Equal("Data Entry/Edit - Subject(s) of Chart||Jones|True", lines)
         Assert.Equal(Chr(0), slash.KeyChar)
         Assert.Equal("Henry/Jones//Susan/Jones//Clare/Jones//Jeremy/Jones/Twelfth", page.Tb101.Text)
+
+        Dim longer = String.Join("/", Enumerable.Range(1, 12).Select(Function(i) "Line " & i & " of a subject longer than thirty"))
+        page.Tb101.Text = longer
+        Answer(Sub() Raise(page.Tb101, "OnClick", EventArgs.Empty), Edit(Sub(d) lines = d.Txe12.Text, ok:=False))
+        Assert.Equal("Line 12 of a subject longer than thirty", lines)
+        Assert.Equal(longer, page.Tb101.Text)
     End Sub
 
     <Fact>
