@@ -839,6 +839,7 @@ err_Drin:
                 Exit Select
         End Select
         whu = 0
+        ba.Dispose()
         Exit Sub
         '
     End Sub

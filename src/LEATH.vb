@@ -715,6 +715,7 @@ L1:
 
 
 
+        If cbm IsNot Nothing Then ChtL.Image = Nothing : cbm.Dispose() 'Release the previous drawing
         cbm = New Bitmap(ix, iy)                                    'Create Bitmap 
 
 
@@ -789,6 +790,7 @@ L0:
                 Dm2a6(gr)
         End Select
         whu = 0
+        bcold.Dispose()
     End Sub
     Private Sub DmGen1(ByVal gg As System.Drawing.Graphics)
         'This routine evaluates the minimum circle radius for the Generation 1 subject circle
