@@ -45,15 +45,20 @@ Public Class ChartTests
         Return CType(CType(Hidden(chart, "fsz"), Single()).Clone(), Single())
     End Function
 
+    ''' <summary>A long first parent line lowers the font size of generation 2 and of no later one.</summary>
+    Private Shared Sub AssertALongParentLineShrinksItsGenerationAlone(page As ANCEDENT, menu As ToolStripMenuItem)
+        Dim before = Drawn(menu, AddressOf FontSizes)
+        page.Tb201.Text = New String("W"c, 70)
+        Dim after = Drawn(menu, AddressOf FontSizes)
+        Assert.True(after(2) < before(2), String.Join(",", before) & " | " & String.Join(",", after))
+        Assert.Equal(before.Skip(3), after.Skip(3))
+    End Sub
+
     <Fact>
     Public Sub ACircleGenerationIsSizedByItsOwnLinesAlone()
         Dim page = Start()
         Behind(page)
-        Dim before = Drawn(page.CircleToolStripMenuItem, AddressOf FontSizes)
-        page.Tb201.Text = New String("W"c, 70)
-        Dim after = Drawn(page.CircleToolStripMenuItem, AddressOf FontSizes)
-        Assert.True(after(2) < before(2), String.Join(",", before) & " | " & String.Join(",", after))
-        Assert.Equal(before.Skip(3), after.Skip(3))
+        AssertALongParentLineShrinksItsGenerationAlone(page, page.CircleToolStripMenuItem)
     End Sub
 
     <Fact>
@@ -61,13 +66,9 @@ Public Class ChartTests
         Dim page = Start()
         Behind(page)
         page.Tb101.Text = "Henry Jones Smith/Cardiff/Wales/1900"
-        Dim before = Drawn(page.SemicircleToolStripMenuItem, AddressOf FontSizes)
         Dim centre = Drawn(page.SemicircleToolStripMenuItem, Function(f) {CInt(Hidden(f, "cenrad")), CInt((4 + 2) * Int(CSng(Hidden(f, "g1fohi")))) + CInt(Hidden(f, "ug1diamadj"))})
         Assert.True(centre(0) >= centre(1), centre(0) & " < " & centre(1))
-        page.Tb201.Text = New String("W"c, 70)
-        Dim after = Drawn(page.SemicircleToolStripMenuItem, AddressOf FontSizes)
-        Assert.True(after(2) < before(2), String.Join(",", before) & " | " & String.Join(",", after))
-        Assert.Equal(before.Skip(3), after.Skip(3))
+        AssertALongParentLineShrinksItsGenerationAlone(page, page.SemicircleToolStripMenuItem)
     End Sub
 
     <Fact>
