@@ -54,6 +54,8 @@ Friend Module Ui
     ''' closed and the copyright page answered with Agree, or with Cancel.
     ''' </summary>
     Friend Function Start(Optional keep As Boolean = False, Optional agree As Boolean = True) As ANCEDENT
+        ' Mono's first window can fail to open the display when GDI+ starts beside it, so GDI+ starts first.
+        Call New Bitmap(1, 1).Dispose()
         If Not keep Then
             For Each name In {"OUANC.txt", "OUPNG.txt", "EXTRACOL.txt", "ACTIVATE.txt"}
                 IO.File.Delete(name)
