@@ -35,10 +35,10 @@ Friend Module Ui
                     ' With no window manager here, nothing activates the window; a desktop would.
                     top.BeginInvoke(Sub()
                                         Raise(top, "OnActivated", EventArgs.Empty)
-                                        [step](top)
+                                        Held(top, Sub() [step](top))
                                     End Sub)
                 Else
-                    top.Close()
+                    Held(top, AddressOf top.Close)
                 End If
             End Sub
         t.Start()
@@ -46,6 +46,29 @@ Friend Module Ui
             act()
         Finally
             t.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Runs act on a window. On Mono's file dialog it first waits until the dialog's thumbnail thread
+    ''' is out of its lock, then holds that lock: closing the dialog while the thread waits on the
+    ''' window inside it hangs both.
+    ''' </summary>
+    Private Sub Held(top As Form, act As Action)
+        Dim view = top.Controls.Cast(Of Control)().FirstOrDefault(Function(c) c.GetType().Name = "MWFFileView")
+        Dim thumbs = If(view Is Nothing, Nothing, Hidden(view, "thumbCreator"))
+        If thumbs Is Nothing Then
+            act()
+            Return
+        End If
+        Dim lock = Hidden(thumbs, "lockobject")
+        Do Until Threading.Monitor.TryEnter(lock)
+            Application.DoEvents()
+        Loop
+        Try
+            act()
+        Finally
+            Threading.Monitor.Exit(lock)
         End Try
     End Sub
 
