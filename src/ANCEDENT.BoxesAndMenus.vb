@@ -194,7 +194,7 @@ Partial Public Class ANCEDENT
 
 #Region " A-tars, Ti-tars, Deta, Oila, Jel-eta, H2ia"
 
-    Private Sub ButterflyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButterflyToolStripMenuItem.Click
+    Private Sub RectangleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RectangleToolStripMenuItem.Click
         If ull Then UpRay()
         FEILEAC.ShowDialog()
     End Sub

@@ -16,7 +16,7 @@ Partial Class ANCEDENT
         Me.ChartToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CircleToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SemicircleToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ButterflyToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.RectangleToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.FormatToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ExtraColoursToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.UserToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -165,7 +165,7 @@ Partial Class ANCEDENT
         '
         'ChartToolStripMenuItem
         '
-        Me.ChartToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CircleToolStripMenuItem, Me.SemicircleToolStripMenuItem, Me.ButterflyToolStripMenuItem})
+        Me.ChartToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CircleToolStripMenuItem, Me.SemicircleToolStripMenuItem, Me.RectangleToolStripMenuItem})
         Me.ChartToolStripMenuItem.Name = "ChartToolStripMenuItem"
         Me.ChartToolStripMenuItem.Size = New System.Drawing.Size(46, 20)
         Me.ChartToolStripMenuItem.Text = "Chart"
@@ -182,11 +182,11 @@ Partial Class ANCEDENT
         Me.SemicircleToolStripMenuItem.Size = New System.Drawing.Size(133, 22)
         Me.SemicircleToolStripMenuItem.Text = "Semicircle"
         '
-        'ButterflyToolStripMenuItem
+        'RectangleToolStripMenuItem
         '
-        Me.ButterflyToolStripMenuItem.Name = "ButterflyToolStripMenuItem"
-        Me.ButterflyToolStripMenuItem.Size = New System.Drawing.Size(133, 22)
-        Me.ButterflyToolStripMenuItem.Text = "Rectangle"
+        Me.RectangleToolStripMenuItem.Name = "RectangleToolStripMenuItem"
+        Me.RectangleToolStripMenuItem.Size = New System.Drawing.Size(133, 22)
+        Me.RectangleToolStripMenuItem.Text = "Rectangle"
         '
         'FormatToolStripMenuItem
         '

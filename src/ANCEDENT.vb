@@ -58,7 +58,7 @@ Partial Public Class ANCEDENT
     Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
     Friend WithEvents ChartToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CircleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ButterflyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RectangleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents UserToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RegistrationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ActivationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

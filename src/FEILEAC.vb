@@ -1543,7 +1543,7 @@ L0:
         ' hidden.
         ChtA.SizeMode = PictureBoxSizeMode.Zoom
         ChtA.BackColor = Color.Black
-        ChtA.Image = CType(bm, System.Drawing.Bitmap)
+        ChtA.Image = bm
 
         WholeChartToolStripMenuItem.Enabled = False
         ActualSizeChartToolStripMenuItem.Enabled = True

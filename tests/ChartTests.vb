@@ -97,7 +97,7 @@ Public Class ChartTests
         Dim page = Start()
         Dim png = IO.Path.Combine(IO.Directory.CreateDirectory("rectangle").FullName, "chart.png")
         Dim whole, actual As Boolean
-        Answer(Sub() page.ButterflyToolStripMenuItem.PerformClick(),
+        Answer(Sub() page.RectangleToolStripMenuItem.PerformClick(),
                Sub(f)
                    Dim chart = CType(f, FEILEAC)
                    Raise(chart.ChtA, "OnClick", EventArgs.Empty)
