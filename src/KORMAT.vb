@@ -89,7 +89,7 @@ Public Class KORMAT
         Close()
     End Sub
 
-    Private Sub PB0_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB0.MouseMove, PB1.MouseMove, PB2.MouseMove, PB3.MouseMove, PB4.MouseMove, PB5.MouseMove
+    Private Sub PictureBoxes_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB0.MouseMove, PB1.MouseMove, PB2.MouseMove, PB3.MouseMove, PB4.MouseMove, PB5.MouseMove
         Dim sxrgb, lg, klb, klbx As Integer
         Dim pb0clr As Color
         Dim tss As String
